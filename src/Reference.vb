@@ -4,6 +4,7 @@ Option Explicit On
 Imports System
 Imports System.ServiceModel
 
+Namespace SystemAdminVMService
 <System.Diagnostics.DebuggerStepThroughAttribute(),  _
  System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
 Partial Public Class SystemAdminVendorManagementServiceClient
@@ -127,6 +128,7 @@ Partial Public Class SystemAdminVendorManagementServiceClient
         Return MyBase.Channel.GetClaimErrorCodesReadOnly(sessionId)
     End Function
 End Class
+End Namespace
 
 Namespace Services.SystemAdministration.BusinessObjects
     

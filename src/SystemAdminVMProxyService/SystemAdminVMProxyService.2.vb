@@ -15,7 +15,7 @@ Namespace SystemAdminVMProxyService
     ''' them share the same handling: log in again on an expired session, offer retry or close on
     ''' communication failures, and throw a plain Exception for other faults.
     ''' </summary>
-    Public Class SystemAdminVMProxyService
+    Partial Public Class SystemAdminVMProxyService
         Implements ISystemAdminVMProxyService, IDisposable
 
 #Region "Declarations & Constructor"
