@@ -1,19 +1,10 @@
-Imports Microsoft.Practices.CompositeUI
-Imports Microsoft.Practices.CompositeUI.Services
-Imports TALMEBEX.SystemAdminVMProxyService
 Imports Xunit
 
 Public Class ModuleTests
 
     <Fact>
     Public Sub ModuleLoadRegistersTheProxyService()
-        Dim root As New WorkItem()
-        root.Items.Add(True, "Connected")
-        Dim initializer As New ModuleInitializer(root)
-        initializer.AddServices()
-        initializer.Load()
-
-        Assert.IsType(Of SystemAdminVMProxyService.SystemAdminVMProxyService)(root.Services.Get(Of ISystemAdminVMProxyService)(True))
+        Assert.IsType(Of SystemAdminVMProxyService.SystemAdminVMProxyService)(New Shell(signedIn:=True).Proxy)
     End Sub
 
 End Class
