@@ -38,9 +38,13 @@ End Class
 Public Class ServerFixture
     Implements IDisposable
 
-    Private ReadOnly _host As ServiceHost
+    Private _host As ServiceHost
 
     Public Sub New()
+        Start()
+    End Sub
+
+    Public Sub Start()
         Using client As New SystemAdminVMService.SystemAdminVendorManagementServiceClient()
             _host = SystemAdminVendorManagementService.Open(client.Endpoint.Address.Uri)
         End Using
