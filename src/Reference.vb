@@ -9,7 +9,7 @@ Namespace SystemAdminVMService
  System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
 Partial Public Class SystemAdminVendorManagementServiceClient
     Inherits System.ServiceModel.ClientBase(Of ISystemAdminVendorManagementService)
-    Implements ISystemAdminVendorManagementService
+    Implements ISystemAdminVendorManagementService, System.IDisposable
     
     ''' <summary>
     ''' Thin client for the service contract: every method forwards to the channel from the base
@@ -127,6 +127,14 @@ Partial Public Class SystemAdminVendorManagementServiceClient
         ' for editing.
         Return MyBase.Channel.GetClaimErrorCodesReadOnly(sessionId)
     End Function
+    
+    ''' <summary>
+    ''' Ends a Using block: a faulted client is aborted, since closing it would throw and replace the
+    ''' exception of the call that failed.
+    ''' </summary>
+    Private Sub Dispose() Implements System.IDisposable.Dispose
+        If MyBase.State = System.ServiceModel.CommunicationState.Faulted Then MyBase.Abort() Else MyBase.Close()
+    End Sub
 End Class
 End Namespace
 
