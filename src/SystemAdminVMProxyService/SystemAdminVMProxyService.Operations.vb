@@ -83,8 +83,7 @@ Namespace SystemAdminVMProxyService
                 ' Anything that is not a CommunicationException is not returned to the caller. A
                 ' new Exception with ex's message and ex's inner exception is thrown, so the
                 ' calling catch block ends here and the original exception type is not kept.
-                Dim newEx As New Exception(ex.Message, ex.InnerException)
-                Throw newEx
+                Throw New Exception(ex.Message, ex.InnerException)
             End If
 
             Return msgboxResult
@@ -97,8 +96,7 @@ Namespace SystemAdminVMProxyService
         Private Function ReThrowException(ByVal ex As FaultException) As Object
             ' if we have have a FaultException but not TALMEBEX fault exception then convert it 
             ' any other type of exception will be given back to client as is and client will throw it.
-            Dim newEx As New Exception(ex.Message, ex.InnerException)
-            Throw newEx
+            Throw New Exception(ex.Message, ex.InnerException)
         End Function
 
         ''' <summary>
@@ -110,14 +108,14 @@ Namespace SystemAdminVMProxyService
             If ex.Detail IsNot Nothing Then
 
                 ' Get the exception detail
-                Dim vmException As String = CStr(ex.Message & ControlChars.CrLf & ex.Detail.Message)
+                Dim vmException As String = ex.Message & ControlChars.CrLf & ex.Detail.Message
 
                 ' If the exception contains a list of exceptions, extract the messages
                 For Each exceptionItem As String In ex.Detail.Exceptions
                     ' Lines are joined with CrLf. For example, a fault "Save failed" with detail
                     ' "Invalid rows" and items "Row 3" and "Row 7" gives four lines.
                     ' Detail.Exceptions must not be Nothing, because For Each over Nothing throws.
-                    vmException = CStr(vmException & ControlChars.CrLf & exceptionItem)
+                    vmException = vmException & ControlChars.CrLf & exceptionItem
                 Next
 
                 ' Exception strings cannot be longer than 2000 characters
@@ -125,7 +123,7 @@ Namespace SystemAdminVMProxyService
                 If vmException.Length > 2000 Then
                     ' Keeps the first 2000 characters only. A 2,350-character text loses its last
                     ' 350 characters, which can cut a line in the middle.
-                    vmException = CStr(vmException.Substring(0, 2000))
+                    vmException = vmException.Substring(0, 2000)
                 End If
 
                 Dim newEx As New Exception(vmException, ex.InnerException)
@@ -143,8 +141,7 @@ Namespace SystemAdminVMProxyService
             Else
                 ' if we have have a FaultException but not TALMEBEX fault exception then convert it 
                 ' any other type of exception will be given back to client as is and client will throw it.
-                Dim newEx As New Exception(ex.Message, ex.InnerException)
-                Throw newEx
+                Throw New Exception(ex.Message, ex.InnerException)
             End If
         End Sub
 
