@@ -157,43 +157,39 @@ Namespace SystemAdminVMProxyService
         Private Function GetCommunicationExceptionReason(ByVal ex As CommunicationException) As String
             Dim exceptionReason As String = String.Empty
 
-            ' matches is always True, so each "matches = TypeOf ..." comparison reduces to the
-            ' plain type test.
-            Dim matches As Boolean = True
-
             ' Branches are tested top to bottom and the first match wins. A derived exception type
             ' must therefore come before any type it inherits from, or its text is never shown.
-            If matches = TypeOf ex Is ActionNotSupportedException Then
+            If TypeOf ex Is ActionNotSupportedException Then
                 exceptionReason = "The action related to the operation invoked does not match any action of operations in the server."
-            ElseIf matches = TypeOf ex Is AddressAccessDeniedException Then
+            ElseIf TypeOf ex Is AddressAccessDeniedException Then
                 exceptionReason = "Access to the address is denied."
-            ElseIf matches = TypeOf ex Is AddressAlreadyInUseException Then
+            ElseIf TypeOf ex Is AddressAlreadyInUseException Then
                 exceptionReason = "Address is unavailable because it is already in use."
-            ElseIf matches = TypeOf ex Is ChannelTerminatedException Then
+            ElseIf TypeOf ex Is ChannelTerminatedException Then
                 exceptionReason = "Channel is terminated due to server closing the associated connection."
-            ElseIf matches = TypeOf ex Is CommunicationObjectAbortedException Then
+            ElseIf TypeOf ex Is CommunicationObjectAbortedException Then
                 exceptionReason = "The call to a communication object has aborted."
-            ElseIf matches = TypeOf ex Is CommunicationObjectFaultedException Then
+            ElseIf TypeOf ex Is CommunicationObjectFaultedException Then
                 exceptionReason = "The call to a communication object has faulted."
-            ElseIf matches = TypeOf ex Is System.ServiceModel.Dispatcher.MessageFilterException Then
+            ElseIf TypeOf ex Is System.ServiceModel.Dispatcher.MessageFilterException Then
                 exceptionReason = "The quota of nodes inspected by a filter is exceeded."
-            ElseIf matches = TypeOf ex Is EndpointNotFoundException Then
+            ElseIf TypeOf ex Is EndpointNotFoundException Then
                 exceptionReason = "Remote endpoint could not be found or reached."
-            ElseIf matches = TypeOf ex Is FaultException Then
+            ElseIf TypeOf ex Is FaultException Then
                 exceptionReason = "SOAP Fault."
-            ElseIf matches = TypeOf ex Is PoisonMessageException Then
+            ElseIf TypeOf ex Is PoisonMessageException Then
                 exceptionReason = "The Message is deemed poison."
-            ElseIf matches = TypeOf ex Is ProtocolException Then
+            ElseIf TypeOf ex Is ProtocolException Then
                 exceptionReason = "Communication with the remote party is impossible due to mismatched data transfer protocols."
-            ElseIf matches = TypeOf ex Is System.ServiceModel.Security.MessageSecurityException Then
+            ElseIf TypeOf ex Is System.ServiceModel.Security.MessageSecurityException Then
                 exceptionReason = "Error with the security applied on a message."
-            ElseIf matches = TypeOf ex Is System.ServiceModel.Security.SecurityAccessDeniedException Then
+            ElseIf TypeOf ex Is System.ServiceModel.Security.SecurityAccessDeniedException Then
                 exceptionReason = "Security authorization request failed."
-            ElseIf matches = TypeOf ex Is System.ServiceModel.Security.SecurityNegotiationException Then
+            ElseIf TypeOf ex Is System.ServiceModel.Security.SecurityNegotiationException Then
                 exceptionReason = "Error in negotiating the security context for a message."
-            ElseIf matches = TypeOf ex Is ServerTooBusyException Then
+            ElseIf TypeOf ex Is ServerTooBusyException Then
                 exceptionReason = "Server is too busy to accept a message."
-            ElseIf matches = TypeOf ex Is ServiceActivationException Then
+            ElseIf TypeOf ex Is ServiceActivationException Then
                 exceptionReason = "Service failed to activate."
             Else
                 ' Types not listed fall back to the exception's own message.
