@@ -3,7 +3,7 @@ Imports TALMEBEX.SystemAdminVMProxyService
 Imports Xunit
 
 ''' <summary>
-''' Each job saves new records, then changes or deletes some beside another new one, and loads the
+''' Each test saves new records, then changes or deletes some beside another new one, and loads the
 ''' result through the module, the generated client and the stand-in server.
 ''' </summary>
 <Collection("Server")>
